@@ -191,9 +191,9 @@ Public Class MedPlayer2
     Public ReadOnly Property CurrentPosition As String
         Get
             If Position.TotalMilliseconds > 0 Then
-                ' Drops the hours and keeps eight characters, because the length equals the index
-                ' of ".". For example, "00:01:23.4560000" becomes "01:23.45".
-                _currentpos = Position.ToString.Substring(3, (Position.ToString.LastIndexOf(".")))
+                ' Drops the hours and keeps hundredths, for example "00:01:23.4560000" becomes
+                ' "01:23.45" and "00:00:01" becomes "00:01.00".
+                _currentpos = Position.ToString("mm\:ss\.ff")
 
             Else
                 _currentpos = "00:00.00"
@@ -204,8 +204,8 @@ Public Class MedPlayer2
     Public ReadOnly Property CurrenPosMilliseconds As String
         Get
             If Position.TotalMilliseconds > 0 Then
-                ' Keeps one decimal place, for example 83456.789 becomes "83456.7".
-                _currentposmilliseconds = Position.TotalMilliseconds.ToString.Substring(0, Position.TotalMilliseconds.ToString.IndexOf(".") + 2)
+                ' Keeps one decimal place, for example 83456.789 becomes "83456.7" and 1000 stays "1000".
+                _currentposmilliseconds = ((Position.Ticks \ 1000) / 10).ToString
             Else
                 _currentposmilliseconds = "0"
             End If
@@ -320,7 +320,7 @@ Public Class MedPlayer2
         Try
             ' NaturalDuration.TimeSpan throws when the media has no known duration. The event is
             ' then not raised and the previous length stays.
-            _mediaLength = NaturalDuration.TimeSpan.ToString.Substring(3, NaturalDuration.TimeSpan.ToString.LastIndexOf("."))
+            _mediaLength = NaturalDuration.TimeSpan.ToString("mm\:ss\.ff")
             RaiseEvent MediaLengthChanged(Me, _mediaLength)
         Catch ex As Exception
         End Try
@@ -332,7 +332,7 @@ Public Class MedPlayer2
                 _Url = Source.AbsolutePath
             Else
                 ' Turns the URI path into a Windows path for TagLib.
-                _Url = Replace(Source.AbsolutePath, "/", "\")
+                _Url = Replace(Source.LocalPath, "/", "\")
             End If
 
             Try
