@@ -188,7 +188,7 @@ Public Class Captionloader
         If first.ToLower.Contains("webvtt") Or first.ToLower.Contains("webvtt file") Then
 
             ' webvtt or srt file
-            Dim scond As String = stream.ReadLine()
+            Dim scond As String = If(stream.ReadLine(), "")
 
             ' After a WEBVTT header, the second line must be blank or "cue-1". Any other text on
             ' line two makes the file Notsupported.
@@ -225,6 +225,8 @@ End Class
 ' For VB6 IDispatch Support
 Public Class CaptionLoaderVb6
     Public Event CaptionLoaded()
+    ' AddressOf on a late-bound object makes a new delegate each time, so the one added is kept for removal.
+    Private vb6Handlers As New Dictionary(Of Object, CaptionLoadedEventHandler)
 
     Public Sub SetEventHandler(VB6FormOrClassEvent As Object)
         'Add an event handler (sub) with defined cooresponding parameters to the above
@@ -233,14 +235,15 @@ Public Class CaptionLoaderVb6
         Try
             ' This uses late binding, so the VB6 object must expose a parameterless CaptionLoaded
             ' method. Otherwise only the exception message is written.
-            AddHandler Me.CaptionLoaded, AddressOf VB6FormOrClassEvent.CaptionLoaded
+            vb6Handlers(VB6FormOrClassEvent) = AddressOf VB6FormOrClassEvent.CaptionLoaded
+            AddHandler Me.CaptionLoaded, vb6Handlers(VB6FormOrClassEvent)
         Catch ex As Exception
             WriteLine(ex.Message)
         End Try
     End Sub
     Public Sub RemoveEventHandler(VB6FormOrClassEvent As Object)
         Try
-            RemoveHandler Me.CaptionLoaded, AddressOf VB6FormOrClassEvent.CaptionLoaded
+            If vb6Handlers.ContainsKey(VB6FormOrClassEvent) Then RemoveHandler Me.CaptionLoaded, vb6Handlers(VB6FormOrClassEvent)
         Catch ex As Exception
             WriteLine(ex.Message)
         End Try

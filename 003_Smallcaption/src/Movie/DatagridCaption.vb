@@ -92,11 +92,17 @@ Public Class DatagridCaption
         End Try
     End Sub
 
+    ' AddressOf on a late-bound object makes a new delegate each time, so the ones added are kept for removal.
+    Private vb6Clicked As New Dictionary(Of Object, CellClickedEventHandler)
+    Private vb6Loaded As New Dictionary(Of Object, CaptionLoadedEventHandler)
+
     Public Sub SetEventHandler(VB6FormOrClassEvent As Object)
         Try
             ' If the second AddHandler fails, the first stays attached.
-            AddHandler CellClicked, AddressOf VB6FormOrClassEvent.CellClicked
-            AddHandler CaptionLoaded, AddressOf VB6FormOrClassEvent.CaptionLoaded
+            vb6Clicked(VB6FormOrClassEvent) = AddressOf VB6FormOrClassEvent.CellClicked
+            vb6Loaded(VB6FormOrClassEvent) = AddressOf VB6FormOrClassEvent.CaptionLoaded
+            AddHandler CellClicked, vb6Clicked(VB6FormOrClassEvent)
+            AddHandler CaptionLoaded, vb6Loaded(VB6FormOrClassEvent)
         Catch ex As Exception
             WriteLine(ex.Message)
         End Try
@@ -104,8 +110,8 @@ Public Class DatagridCaption
 
     Public Sub RemoveEventHandler(VB6FormOrClassEvent As Object)
         Try
-            RemoveHandler CellClicked, AddressOf VB6FormOrClassEvent.CellClicked
-            RemoveHandler CaptionLoaded, AddressOf VB6FormOrClassEvent.CaptionLoaded
+            If vb6Clicked.ContainsKey(VB6FormOrClassEvent) Then RemoveHandler CellClicked, vb6Clicked(VB6FormOrClassEvent)
+            If vb6Loaded.ContainsKey(VB6FormOrClassEvent) Then RemoveHandler CaptionLoaded, vb6Loaded(VB6FormOrClassEvent)
         Catch ex As Exception
             WriteLine(ex.Message)
         End Try
@@ -123,7 +129,7 @@ Public Class DatagridCaption
         MyBase.Show()
     End Sub
     Overloads Sub Close()
-        MyBase.Finalize()
+        Me.Dispose()
     End Sub
 #End Region
 End Class

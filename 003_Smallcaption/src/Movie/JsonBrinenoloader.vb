@@ -54,7 +54,7 @@ Public Class JsonBrinenoloader
 
                         nCaption.Caption = txt
                         nCaption.Start = DoubletoIntertime(json("start"))
-                        nCaption.End = DoubletoIntertime(json("end"))
+                        If json.ContainsKey("end") Then nCaption.End = DoubletoIntertime(json("end"))
                         _sami.Add(nCaption)
                     Next
                 End If
@@ -110,7 +110,7 @@ Public Class JsonBrinenoloader
             End If
 
             ' The end-time repair below uses the next entry's Start, so it depends on this order.
-            Sami.Sort(Function(elementA As ICaptionCommand, elementB As ICaptionCommand) elementA.Start < elementB.Start)
+            Sami.Sort(Function(elementA As ICaptionCommand, elementB As ICaptionCommand) elementA.Start.CompareTo(elementB.Start))
             If Sami.Count > 0 Then
                 For l As Integer = 0 To Me.Sami.Count - 1
                     If l = Me.Sami.Count - 1 Then

@@ -213,12 +213,12 @@ Public Class LrcLoader
                     Exit Function
                 End If
 
-                ' This parses minutes. For example, "01:05.47" gives 60000 + 5000 + 47 = 65047.
+                ' This parses minutes. For example, "01:05.47" gives 60000 + 5000 + 470 = 65470.
                 starttime = Integer.Parse(tid.Split(":").GetValue(0).ToString) * 60000
                 Dim second As Integer = 0
                 Dim msecond As Integer = 0
                 If tid.IndexOf(".") > -1 Then
-                    msecond = Integer.Parse(tid.Substring(tid.IndexOf(".") + 1))
+                    msecond = CInt(Val("0" & tid.Substring(tid.IndexOf("."))) * 1000)
 
                     ' Seconds are the two characters after the last colon.
                     second = Integer.Parse(tid.Substring(tid.LastIndexOf(":") + 1, 2).ToString) * 1000
@@ -232,7 +232,7 @@ Public Class LrcLoader
 
                 Dim TheTime As TimeSpan = TimeSpan.FromMilliseconds(starttime)
 
-                ' The time is rounded to the nearest 100 ms, so 65047 becomes 65000.
+                ' The time is rounded to the nearest 100 ms, so 65470 becomes 65500.
                 Parsetime = Math.Round(TheTime.TotalMilliseconds / 100) * 100
 
             Catch ex As Exception

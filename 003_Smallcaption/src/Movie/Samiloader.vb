@@ -96,7 +96,7 @@ Public Class Samiloader
                     End If
                 End If
             Next
-            sami.Sort(Function(elementA As ICaptionCommand, elementB As ICaptionCommand) CInt(elementA.Start < elementB.Start))
+            sami.Sort(Function(elementA As ICaptionCommand, elementB As ICaptionCommand) elementA.Start.CompareTo(elementB.Start))
         End Sub
 
         Private Function FindArtist(ByVal value As String) As String
@@ -426,9 +426,8 @@ Public Class Samiloader
 
                 ' get the name of the class...
                 Dim name As String
-                ' The first character is dropped before trimming; for example, " .ENCC " becomes
-                ' ".ENCC".
-                name = NameRulesArray(0).ToString.Remove(0, 1).Trim
+                ' For example, " .ENCC " becomes ".ENCC".
+                name = NameRulesArray(0).ToString.Trim
                 Dim stylec As StyleClass = GetCssClass(parts, name)
                 ' GetCssClass returns an empty StyleClass when no selector matches, so only
                 ' matched rules with at least one attribute are stored.

@@ -105,7 +105,7 @@ Public Class TtmlDfxpLoader
                                     .End = If(Not item.Attribute("end") Is Nothing, _
                                    Intertime(System.TimeSpan.Parse(item.Attribute("end").Value.ToString)), _
                                    If(Not item.Attribute("dur") Is Nothing, _
-                                   Intertime(System.TimeSpan.Parse(item.Attribute("dur").Value.ToString)), _
+                                   Intertime(System.TimeSpan.Parse(item.Attribute("begin").Value.ToString) + System.TimeSpan.Parse(item.Attribute("dur").Value.ToString)), _
                                    -1))})
 
         ' Only the first body that has any attributes is checked. Its "style" becomes the default
@@ -173,7 +173,7 @@ Public Class TtmlDfxpLoader
                                     .End = If(Not item.Attribute("end") Is Nothing, _
                                    Intertime(System.TimeSpan.Parse(item.Attribute("end").Value.ToString)), _
                                    If(Not item.Attribute("dur") Is Nothing, _
-                                   Intertime(System.TimeSpan.Parse(item.Attribute("dur").Value.ToString)), _
+                                   Intertime(System.TimeSpan.Parse(item.Attribute("begin").Value.ToString) + System.TimeSpan.Parse(item.Attribute("dur").Value.ToString)), _
                                    -1))})
 
         Dim _bodestylecheck = From bodstyle In xdoc.Descendants(XName.[Get]("body", "http://www.w3.org/2006/10/ttaf1")) _
@@ -260,7 +260,7 @@ Public Class TtmlDfxpLoader
 
                     ElseIf attr.Name = "dur" Or attr.Name = "Dur" Or _
                      attr.Name = "DUR" Then
-                        captionCommand.End = Intertime(System.TimeSpan.Parse(attr.Value.ToString))
+                        captionCommand.End = captionCommand.Start + Intertime(System.TimeSpan.Parse(attr.Value.ToString))
                     ElseIf attr.Name = "end" Or attr.Name = "End" Or _
                      attr.Name = "END" Then
                         captionCommand.End = Intertime(System.TimeSpan.Parse(attr.Value.ToString))
@@ -316,7 +316,7 @@ Public Class TtmlDfxpLoader
                         ' "{ns}name" form.
                         _temp.Attributes.Add(attr.Name.ToString.Replace("{http://www.w3.org/2006/04/ttaf1#styling}", ""), attr.Value)
                     Next
-                    If _temp.Attributes("id") <> Nothing Then
+                    If _temp.Attributes.ContainsKey("id") Then
                         ' SortedList.Add throws on a duplicate id. In the namespaced path that
                         ' exception reaches ParseCaptionData's Catch, and nothing is loaded.
                         _stylecssList.Add(_temp.Attributes("id"), _temp)
@@ -346,7 +346,7 @@ Public Class TtmlDfxpLoader
                         _temp.Typecss = IStyleClass.CssType.ttaf1styling
                         _temp.Attributes.Add(attr.Name.ToString.Replace("{http://www.w3.org/2006/04/ttaf1#styling}", ""), attr.Value)
                     Next
-                    If _temp.Attributes("id") <> Nothing Then
+                    If _temp.Attributes.ContainsKey("id") Then
                         _stylecssList.Add(_temp.Attributes("id"), _temp)
                     End If
                 End If
@@ -373,7 +373,7 @@ Public Class TtmlDfxpLoader
                         _temp.Typecss = IStyleClass.CssType.ttaf1styling
                         _temp.Attributes.Add(attr.Name.ToString.Replace("{http://www.w3.org/2006/04/ttaf1#styling}", ""), attr.Value)
                     Next
-                    If _temp.Attributes("id") <> Nothing Then
+                    If _temp.Attributes.ContainsKey("id") Then
                         _stylecssList.Add(_temp.Attributes("id"), _temp)
                     End If
                 End If

@@ -96,7 +96,7 @@ Public Class WebVttSrtLoader
                 End If
             Next
 
-            Sami.Sort(Function(elementA, elementB) CBool(elementA.Start < elementB.Start))
+            Sami.Sort(Function(elementA, elementB) elementA.Start.CompareTo(elementB.Start))
 
             ' A zero or negative duration ends at the next caption's start, which needs start
             ' order. The last caption gets 1500 ms.
@@ -151,7 +151,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(seper(0))
+                Dim post As TimeSpan = TimeSpan.Parse(seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                 Return True
             Else
                 Return False
@@ -166,7 +166,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(seper(0))
+                Dim post As TimeSpan = TimeSpan.Parse(seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                 Return post
             Else
                 Return New TimeSpan()
@@ -183,7 +183,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(seper(2))
+                Dim post As TimeSpan = TimeSpan.Parse(seper(2).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                 Return post
             Else
                 Return New TimeSpan()
