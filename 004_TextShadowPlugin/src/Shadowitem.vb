@@ -1,5 +1,4 @@
 Imports System.ComponentModel
-Imports System.ComponentModel.INotifyPropertyChanged
 Imports System.Runtime.Serialization
 
 
