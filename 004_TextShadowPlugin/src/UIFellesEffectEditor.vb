@@ -1,8 +1,9 @@
 Imports System.ComponentModel
 
 ''' <summary>
-''' Offers a gradient property's CSS keywords in the property grid as a drop-down list, by property
-''' name: Shape, Sizes, Position, Direction, Angle and ColorStop. Other text may still be typed.
+''' Offers a gradient property's CSS keywords, the ones the gradient parser reads, in the property
+''' grid as a drop-down list, by property name: Shape, Sizes, Position and Direction. Any other text
+''' may still be typed; Angle and ColorStop take numbers and get no list.
 ''' </summary>
 Public Class UIFellesEffectEditor
     Inherits StringConverter
@@ -21,10 +22,6 @@ Public Class UIFellesEffectEditor
             Case "Direction"
                 ' "to" takes a side or a corner, never the centre.
                 Return Positions.Where(Function(p) Not p.Contains("center")).ToArray()
-            Case "Angle"
-                Return {"0", "45", "90", "135", "180", "225", "270", "315"}
-            Case "ColorStop"
-                Return {"0", "25", "50", "75", "100"}
         End Select
         Return Nothing
     End Function

@@ -45,6 +45,11 @@ Public Class gSizer
         Drop.Items.Add(New ToolStripControlHost(Bar) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False})
     End Sub
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then Drop.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Public Property Animate As Boolean = True
     ''' <summary>
     ''' How many steps the bar's fill takes to glide to a new value when Animate is set.
