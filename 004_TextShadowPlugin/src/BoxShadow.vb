@@ -180,15 +180,15 @@ Public Class BoxShadow
         End If
     End Sub
     ''' <summary>
-    ''' Starts an empty shadow set. The preview is written directly because an empty list raises no
-    ''' ListChanged to trigger Build.
+    ''' Starts an empty shadow set. An empty list raises no ListChanged, so Build is called here to
+    ''' clear the preview and CurrentShadow.
     ''' </summary>
     Public Sub NewShadows()
         Try
             ShadowList = New BindingList(Of Shadowitem)
             ListBox1.DataSource = ShadowList
             ListBox1.DisplayMember = "ShadowColor"
-            Wb.DocumentText = getHtml("")
+            Build()
         Catch ex As Exception
 
         End Try

@@ -331,8 +331,8 @@ Partial Public Class Css3AvancedGradient
                             Continue For
                         End If
 
-                        If IsExtentKeword(sArr(0)) And IsAt(Chkarr(1)) And IsPosition(Chkarr(2).Trim) = True Then
-                            rg.Shape = sArr(0)
+                        If IsExtentKeword(Chkarr(0)) And IsAt(Chkarr(1)) And IsPosition(Chkarr(2).Trim) = True Then
+                            rg.Sizes = Chkarr(0).ToLower.Trim
                             rg.Position = Chkarr(2).ToLower.Trim
                             'end block
                             Continue For
@@ -387,6 +387,7 @@ Partial Public Class Css3AvancedGradient
                         End If
 
                         If IsExtentKeword(Chkarr(0)) And IsAt(Chkarr(1)) And IsPosition(Chkarr(2).Trim & " " & Chkarr(3).Trim) = True Then
+                            rg.Sizes = Chkarr(0).ToLower.Trim
                             rg.Position = Chkarr(2).Trim & " " & Chkarr(3).Trim
                             'end block
                             Continue For
@@ -426,6 +427,7 @@ Partial Public Class Css3AvancedGradient
 
                         If IsShape(Chkarr(0)) And IsSize(Chkarr(1)) And IsAt(Chkarr(2)) And IsSize(Chkarr(3).Trim) And IsSize(Chkarr(4).Trim) = True Then
                             If True Then
+                                rg.Shape = Chkarr(0).ToLower.Trim
                                 Dim TmpSize0 As Integer = CInt(SizeFix(Chkarr(1).Trim))
                                 rg.ShapeSize = New Size(TmpSize0, TmpSize0)
                                 TmpSize0 = CInt(SizeFix(Chkarr(3).Trim))
@@ -437,6 +439,7 @@ Partial Public Class Css3AvancedGradient
                         End If
 
                         If IsShape(Chkarr(0)) And IsSize(Chkarr(1)) And IsSize(Chkarr(2)) And IsAt(Chkarr(3)) And IsPosition(Chkarr(4).Trim) = True Then
+                            rg.Shape = Chkarr(0).ToLower.Trim
                             Dim TmpSize0 As Integer = CInt(SizeFix(Chkarr(1).Trim))
                             Dim TmpY1 As Integer = CInt(SizeFix(Chkarr(2).Trim))
                             rg.ShapeSize = New Size(TmpSize0, TmpY1)

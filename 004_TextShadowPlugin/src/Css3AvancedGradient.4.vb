@@ -419,7 +419,7 @@ Partial Public Class Css3AvancedGradient
     ''' </summary>
     Private Function IsPosition(value As String) As Boolean
         Select Case value.ToLower.Trim
-            Case "left top", "top left", "center top", "top center", "right top", "top right", "left center", "left center", "center", "right center", "center right", "left bottom", "bottom left", "bottom center", "center bottom", "bottom right", "right bottom", "top", "left", "right", "bottom"
+            Case "left top", "top left", "center top", "top center", "right top", "top right", "left center", "center left", "center", "right center", "center right", "left bottom", "bottom left", "bottom center", "center bottom", "bottom right", "right bottom", "top", "left", "right", "bottom"
                 Return True
             Case Else
                 Return False

@@ -109,4 +109,30 @@ Public Class FrmBoxShadow
         End Try
     End Sub
 
+    Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyToolStripMenuItem.Click
+        Try
+            If BoxShadow1.CurrentShadow <> "" Then My.Computer.Clipboard.SetText(BoxShadow1.CurrentShadow)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub PasteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PasteToolStripMenuItem.Click
+        Try
+            ' Empty clipboard text leaves the shadows unchanged (the setter ignores "").
+            BoxShadow1.CurrentShadow = My.Computer.Clipboard.GetText
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
+        Try
+            If BoxShadow1.ListBox1.SelectedIndex > -1 Then BoxShadow1.ShadowList.RemoveAt(BoxShadow1.ListBox1.SelectedIndex)
+        Catch ex As Exception
+        End Try
+    End Sub
+
 End Class

@@ -135,7 +135,7 @@ Partial Class FrmShadow
         'Effectimages1
         '
         Me.Effectimages1.EffectsPath = ""
-        Me.Effectimages1.FileExtension = "*.textshadow"
+        Me.Effectimages1.FileExtension = "*.txtshadow"
         Me.Effectimages1.Images = Nothing
         Me.Effectimages1.Location = New System.Drawing.Point(466, 32)
         Me.Effectimages1.Name = "Effectimages1"

@@ -170,14 +170,14 @@ Public Class MsRadialGradient
             Dim cscode As String = "("
             ' The first branch that matches the set fields writes the prefix. If none matches, no
             ' prefix is written and only the stops follow. For example, Shape "circle", ShapeSize
-            ' 40 x 20 and AtPosition (10,30) give "circle 20% 40% at 10% 30%,", with height before
-            ' width.
+            ' 40 x 20 and AtPosition (10,30) give "circle 40% 20% at 10% 30%,", width first as the
+            ' parser reads it.
             If Shape <> "" And Not ShapeSize.IsEmpty And Not _atposition.IsEmpty And Position = "" And Sizes = "" Then
 
-                cscode += Shape + " " + ShapeSize.Height.ToString + "% " + ShapeSize.Width.ToString + "% at " + AtPosition.X.ToString + "% " + AtPosition.Y.ToString + "%,"
+                cscode += Shape + " " + ShapeSize.Width.ToString + "% " + ShapeSize.Height.ToString + "% at " + AtPosition.X.ToString + "% " + AtPosition.Y.ToString + "%,"
             ElseIf Shape <> "" And Not ShapeSize.IsEmpty And Position <> "" And _atposition.IsEmpty And Sizes = "" Then
 
-                cscode += Shape + " " + ShapeSize.Height.ToString + "% " + ShapeSize.Width.ToString + "% at " + Position + ","
+                cscode += Shape + " " + ShapeSize.Width.ToString + "% " + ShapeSize.Height.ToString + "% at " + Position + ","
             ElseIf Shape <> "" And Sizes <> "" And Not _atposition.IsEmpty And ShapeSize.IsEmpty And Position = "" Then
 
                 cscode += Shape + " " + Sizes + " at " + AtPosition.X.ToString + "% " + AtPosition.Y.ToString + "%,"
@@ -185,10 +185,10 @@ Public Class MsRadialGradient
                 cscode += Shape + " " + Sizes + " at " + Position + ","
             ElseIf Shape = "" And Not ShapeSize.IsEmpty And Not _atposition.IsEmpty And Position = "" And Sizes = "" Then
 
-                cscode += ShapeSize.Height.ToString + "% " + ShapeSize.Width.ToString + "% at " + AtPosition.X.ToString + "% " + AtPosition.Y.ToString + "%,"
+                cscode += ShapeSize.Width.ToString + "% " + ShapeSize.Height.ToString + "% at " + AtPosition.X.ToString + "% " + AtPosition.Y.ToString + "%,"
             ElseIf Shape = "" And Not ShapeSize.IsEmpty And _position <> "" And _atposition.IsEmpty And Sizes = "" Then
 
-                cscode += ShapeSize.Height.ToString + "% " + ShapeSize.Width.ToString + "% at " + Position + ","
+                cscode += ShapeSize.Width.ToString + "% " + ShapeSize.Height.ToString + "% at " + Position + ","
             ElseIf Shape = "" And Sizes <> "" And Not _atposition.IsEmpty And ShapeSize.IsEmpty And _position = "" Then
 
                 cscode += Sizes + " at " + AtPosition.X.ToString + "% " + AtPosition.Y.ToString + "%,"

@@ -226,8 +226,8 @@ Public Class Shadow
 
 
     ''' <summary>
-    ''' Replaces the list with an empty one and shows the heading with no shadow. Build is not run,
-    ''' so CurrentShadow keeps its previous value until the list next changes.
+    ''' Replaces the list with an empty one and rebuilds, so the heading shows no shadow and
+    ''' CurrentShadow becomes " text-shadow: ;".
     ''' </summary>
     Public Sub NewShadows()
         Try
@@ -236,7 +236,7 @@ Public Class Shadow
             ShadowList = New BindingList(Of Shadowitem)
             Me.ListBox1.DataSource = ShadowList
             Me.ListBox1.DisplayMember = "ShadowColor"
-            Me.Wb.DocumentText = getHtml("")
+            Build()
 
         Catch ex As Exception
 
