@@ -53,6 +53,16 @@ Public Class TextShadowTests
             Assert.Equal(DirectCast(preset.Tag, XDocument).Root.Elements("Shadowitem").Count(), shadow.ShadowList.Count)
             Assert.Equal(Color.FromArgb(-10739968), shadow.ShadowList(0).ShadowColor)
         End Using
+        Using dialog As New FrmGradient(New TestHost)
+            dialog.Show()
+            Dim gradient As Css3AvancedGradient = dialog.Controls.OfType(Of Css3AvancedGradient).Single()
+            Dim list = DirectCast(gradient.Controls.OfType(Of GradientEffectsview).Single().Controls(0), ListView)
+            Dim preset As ListViewItem = list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "deepblue")
+            preset.Selected = True
+            Using expected As New Css3AvancedGradient With {.Css = DirectCast(preset.Tag, XDocument).Root.Attribute("Css").Value}
+                Assert.Equal(expected.Css, gradient.Css)
+            End Using
+        End Using
     End Sub
 
     <Fact>
