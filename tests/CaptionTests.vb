@@ -63,7 +63,7 @@ Public Class CaptionTests
     End Function
 
     <Theory>
-    <InlineData("sample.smi", "1000-2500 Hello there{en-US,English}{white,Arial}|2500-4000 Good night{en-US,English}{white,Arial}")>
+    <InlineData("sample.smi", "1000-2500 Hello there{en-US,English}{white,Arial}|2500-4000 Goodbye{en-US,English}{white,Arial}")>
     <InlineData("sample.lrc", "1000-3500 Hello|3500-5000 World")>
     <InlineData("sample.ttml", "1000-2500 Hello{yellow,s1}|3000-4000 World")>
     <InlineData("sample.dfxp", "1000-2500 Hello|3000-4000 World")>
@@ -96,6 +96,9 @@ Public Class CaptionTests
             Assert.Equal(2, grid.Count)
             Assert.Equal(2, rows.Count)
             Assert.Equal({3000, 4000, "World"}, {rows(1).Cells("Start").Value, rows(1).Cells("End").Value, rows(1).Cells("Caption").Value})
+            grid.Clear()
+            Assert.Equal(0, rows.Count)
+            grid.Controls(0).DrawToBitmap(New Drawing.Bitmap(200, 100), New Drawing.Rectangle(0, 0, 200, 100))
         End Using
     End Sub
 
@@ -144,11 +147,11 @@ Public Class CaptionTests
     End Sub
 
     <Fact>
-    Public Sub WebVttSrtLoaderReadsSrtTimesUnderEnUsAndSortsByStart()
+    Public Sub WebVttSrtLoaderReadsSrtTimesUnderEnUsJoinsTextLinesAndSortsByStart()
         Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
         Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Try
-            Assert.Equal("1000-2000 A|3000-4000 B", Load(Temp("1" & vbCrLf & "00:00:03,000 --> 00:00:04,000" & vbCrLf & "B" & vbCrLf & vbCrLf &
+            Assert.Equal("1000-2000 A|3000-4000 B b", Load(Temp("1" & vbCrLf & "00:00:03,000 --> 00:00:04,000" & vbCrLf & "B" & vbCrLf & "b" & vbCrLf & vbCrLf &
                                                               "2" & vbCrLf & "00:00:01,000 --> 00:00:02,000" & vbCrLf & "A" & vbCrLf)))
         Finally
             Thread.CurrentThread.CurrentCulture = culture

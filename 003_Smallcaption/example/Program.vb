@@ -6,8 +6,8 @@ Module Program
             Return
         End If
         Dim source As String = args(0)
-        ' LoadCaptions takes an absolute path or a URL.
-        If IO.File.Exists(source) Then source = IO.Path.GetFullPath(source)
+        ' LoadCaptions takes an absolute path or a URL; a missing file loads no cues.
+        If Not source.Contains("://") Then source = IO.Path.GetFullPath(source)
         Dim form As New Form With {.Text = "Captions: " & args(0), .Width = 640, .Height = 360}
         Dim grid As New Smallcaption.Movie.DatagridCaption With {.Dock = DockStyle.Fill}
         form.Controls.Add(grid)

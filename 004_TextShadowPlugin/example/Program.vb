@@ -52,6 +52,8 @@ Public Class HostForm
         Controls.Add(Editor)
         Controls.Add(menu)
         MainMenuStrip = menu
+        ' The text box selects all its text when it takes the focus; start with nothing selected.
+        AddHandler Shown, Sub() Editor.Select(0, 0)
     End Sub
 
     Private Sub Open(ByVal dialog As Form)

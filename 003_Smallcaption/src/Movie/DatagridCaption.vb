@@ -37,6 +37,7 @@ Public Class DatagridCaption
     End Property
 
     Public Sub Clear()
+        DGw1.DataSource = Nothing
         Sami.Clear()
     End Sub
 

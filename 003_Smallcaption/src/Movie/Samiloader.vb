@@ -253,7 +253,7 @@ Public Class Samiloader
                                     Dim spacePos As Integer = value.ToLower.IndexOf(" ", idIdx)
                                     Dim closePos As Integer = value.ToLower.IndexOf(">", idIdx)
                                     If closePos > -1 Then
-                                        If spacePos > closePos Then spacePos = closePos
+                                        If spacePos > closePos Or spacePos = -1 Then spacePos = closePos
                                     End If
                                     If spacePos > -1 Then
                                         Dim idName As String = value.Substring(idIdx, spacePos - idIdx)
@@ -299,7 +299,7 @@ Public Class Samiloader
                                     Dim spacePos As Integer = value.ToLower.IndexOf(" ", classIdx)
                                     Dim closePos As Integer = value.ToLower.IndexOf(">", classIdx)
                                     If closePos > -1 Then
-                                        If spacePos > closePos Then spacePos = closePos
+                                        If spacePos > closePos Or spacePos = -1 Then spacePos = closePos
                                     End If
                                     If spacePos > -1 Then
                                         Dim className As String = value.Substring(classIdx, spacePos - classIdx)

@@ -83,9 +83,8 @@ Public Class WebVttSrtLoader
                         postcue = True
                     ElseIf webVTTparsing = True And startParsing = True Then
                     Else
-                        ' Each SRT text line replaces the caption, while later WebVTT lines are
-                        ' appended after a space.
-                        obj.Caption = CleanCaption(s.Trim)
+                        ' Each text line is appended to the caption after a space.
+                        obj.Caption = If(obj.Caption = "", "", obj.Caption & " ") & CleanCaption(s.Trim)
                         If webVTTparsing = True Then postcue = True
                     End If
                 End If
