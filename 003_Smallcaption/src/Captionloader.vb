@@ -339,7 +339,7 @@ Public Class Captionloader
         If firstline.ToLower().Contains("webvtt") Or firstline.ToLower().Contains("webvtt file") Then
             secondline = parser.ReadLine()
 
-            If secondline.Trim().ToLower() = "cue-1" Or secondline.Trim() = "" Then
+            If secondline IsNot Nothing AndAlso (secondline.Trim().ToLower() = "cue-1" Or secondline.Trim() = "") Then
                 Return Captionformat.Webvtt_Srt
             Else
                 Return Captionformat.Notsupported
