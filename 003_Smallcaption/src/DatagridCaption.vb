@@ -175,7 +175,7 @@ Public Class DatagridCaption
             AddHandler Me.CellClicked, AddressOf VB6FormOrClassEvent.CellClicked
 
         Catch vbE As Exception
-            WriteLine(vbE.Message)
+            System.Diagnostics.Debug.WriteLine(vbE.Message)
 
         End Try
 
@@ -188,7 +188,7 @@ Public Class DatagridCaption
             RemoveHandler Me.CellClicked, AddressOf VB6FormOrClassEvent.CellClicked
 
         Catch vbE As Exception
-            WriteLine(vbE.Message)
+            System.Diagnostics.Debug.WriteLine(vbE.Message)
 
         End Try
 
@@ -220,7 +220,7 @@ Public Class DatagridCaption
     End Sub
 
     Public Sub Close()
-        MyBase.Finalize()
+        Me.Dispose()
     End Sub
 
 #End Region
