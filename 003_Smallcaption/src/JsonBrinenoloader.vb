@@ -12,11 +12,12 @@ Public Class JsonBrinenoloader
             Sami.Clear()
             Dim tekstwork As String = data.ReadToEnd
             If tekstwork.ToLower.Trim.StartsWith("processlyricproxyresponse({""status"":") Then
-                ' Keeps the text from the first "(" and then removes every parenthesis, including
-                ' any inside caption text.
-                tekstwork = tekstwork.Substring(tekstwork.IndexOf("("))
-                tekstwork = tekstwork.Replace("(", "")
-                tekstwork = tekstwork.Replace(")", "")
+                ' Keeps the text between the first "(" and the last ")", so parentheses inside
+                ' caption text stay.
+                Dim startpos As Integer = tekstwork.IndexOf("(") + 1
+                Dim endpos As Integer = tekstwork.LastIndexOf(")")
+                If endpos < startpos Then endpos = tekstwork.Length
+                tekstwork = tekstwork.Substring(startpos, endpos - startpos)
                 Dim ser As New System.Web.Script.Serialization.JavaScriptSerializer
                 Dim obj As Object = ser.DeserializeObject(tekstwork)
                 Dim obj2 As Object = obj.Item("response")
@@ -108,7 +109,7 @@ Public Class JsonBrinenoloader
                     Next
                 End If
             End If
-            Sami.Sort(Function(elementA, elementB) CBool(elementA.Start < elementB.Start))
+            Sami.Sort(Function(elementA, elementB) elementA.Start.CompareTo(elementB.Start))
             If Sami.Count > 0 Then
                 ' Runs backwards so RemoveAt does not shift unvisited items.
                 For i As Integer = Sami.Count - 1 To 0 Step -1
