@@ -24,7 +24,7 @@ Public Class LrcLoader
             Sami = songinfo.sami
 
             Sami.Sort(Function(elementA As ICaptionCommand, elementB As ICaptionCommand)
-                          Return (elementA.Start < elementB.Start)
+                          Return If(elementA.Start < elementB.Start, -1, If(elementA.Start > elementB.Start, 1, 0))
                       End Function)
 
 
@@ -94,8 +94,8 @@ Public Class LrcLoader
             sami.Clear()
             Dim content As String = value
 
-            ' Only CR LF ends a line, and empty lines are dropped.
-            Dim lines() As String = content.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+            ' CR LF or LF ends a line, and empty lines are dropped.
+            Dim lines() As String = content.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
             For Each line As String In lines
 
                 ' The check runs before trimming, so a line with leading spaces before "[" is
@@ -106,9 +106,9 @@ Public Class LrcLoader
             Next
 
             For Each str As String In rawLines
-                ' Only lines whose first tag begins with "0" count as timed, so "[ar:" and "[ti:"
+                ' Only lines whose first tag begins with a digit count as timed, so "[ar:" and "[ti:"
                 ' lines never become captions.
-                If str.StartsWith("[0") = False Then Continue For
+                If str.Length < 2 OrElse Char.IsDigit(str(1)) = False Then Continue For
                 Timedlines.Add(str)
             Next
 
@@ -207,10 +207,11 @@ Public Class LrcLoader
                 Dim s As Integer = 0
                 Dim mm As Integer = 0
 
-                ' Digits after the dot are added as milliseconds as they stand: "00:12.75" gives
-                ' 12000 + 75 = 12075.
+                ' Digits after the dot are a fraction of a second: "00:12.75" gives
+                ' 12000 + 750 = 12750.
                 If tid.IndexOf(".") > -1 Then
-                    mm = Integer.Parse(tid.Substring(tid.IndexOf(".") + 1))
+                    Dim frac As String = tid.Substring(tid.IndexOf(".") + 1)
+                    mm = CInt(Integer.Parse(frac) * 1000 / 10 ^ frac.Length)
                     s = Integer.Parse(tid.Substring(tid.LastIndexOf(":") + 1, 2).ToString) * 1000
                 Else
                     s = (Integer.Parse(tid.Split(":"c).GetValue(1).ToString) * 1000)
