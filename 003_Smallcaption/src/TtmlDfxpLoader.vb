@@ -60,12 +60,14 @@ Public Class TtmlDfxpLoader
         Dim cssstyle As SortedList(Of String, IStyleClass) = ParseStyle(xdoc, ns)
         Dim idx As String = String.Empty
         ' This query is deferred. It runs at ToList below, outside the inner Try. A p without a
-        ' begin attribute, or with an unparsable time, throws there and ends the whole load.
+        ' begin attribute, or with a time that cannot be read, is skipped.
         Dim captionCommands As IEnumerable(Of ICaptionCommand) = From node In xdoc.Descendants(ns + "body").Descendants(ns + "div").Descendants(ns + "p")
+                                Let beginTime = ParseBegin(node.Attribute("begin"))
+                                Where beginTime.HasValue
                                 Select New CaptionCommand With _
                                         {
                                         .Caption = node.Value,
-                                        .Start = Intertime(TimeSpan.Parse(node.Attribute("begin").Value.ToString())),
+                                        .Start = Intertime(beginTime.Value),
                                         .Id = If(node.Attribute("style") IsNot Nothing, node.Attribute("style").Value.ToString, "")
                                         }
 
@@ -112,10 +114,12 @@ Public Class TtmlDfxpLoader
         Dim cssstyle As SortedList(Of String, IStyleClass) = ParseStyle(xdoc)
         Dim idx As String = String.Empty
         Dim captionCommands As IEnumerable(Of ICaptionCommand) = From node In xdoc.Descendants(XName.Get("body", "http://www.w3.org/2006/10/ttaf1")).Descendants(XName.Get("div", "http://www.w3.org/2006/10/ttaf1")).Descendants(XName.Get("p", "http://www.w3.org/2006/10/ttaf1"))
+                                Let beginTime = ParseBegin(node.Attribute(XName.Get("begin", "")))
+                                Where beginTime.HasValue
                                 Select New CaptionCommand With _
                                         {
                                         .Caption = node.Value,
-                                        .Start = Intertime(TimeSpan.Parse(node.Attribute(XName.Get("begin", "")).Value.ToString())),
+                                        .Start = Intertime(beginTime.Value),
                                         .Id = If(node.Attribute("style") IsNot Nothing, node.Attribute("style").Value.ToString, "")
                                         }
 
@@ -302,6 +306,22 @@ Public Class TtmlDfxpLoader
         Catch ex As Exception
         End Try
         Return lis
+    End Function
+
+    Private Function ParseBegin(attr As XAttribute) As TimeSpan?
+        If attr Is Nothing Then Return Nothing
+        Dim v As String = attr.Value.Trim()
+        Dim t As TimeSpan
+        If TimeSpan.TryParse(v, t) Then Return t
+        Dim m = Regex.Match(v, "^(\d+(?:\.\d+)?)(h|m|s|ms)$")
+        If Not m.Success Then Return Nothing
+        Dim n As Double = Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+        Select Case m.Groups(2).Value
+            Case "h" : Return TimeSpan.FromHours(n)
+            Case "m" : Return TimeSpan.FromMinutes(n)
+            Case "s" : Return TimeSpan.FromSeconds(n)
+            Case Else : Return TimeSpan.FromMilliseconds(n)
+        End Select
     End Function
 
     Private Function Intertime(tid As TimeSpan) As Integer
