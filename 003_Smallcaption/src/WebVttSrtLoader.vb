@@ -71,8 +71,8 @@ Public Class WebVttSrtLoader
                             skip = True
                         End If
                     Else
-                        ' Any line whose first space-separated token parses as a TimeSpan counts
-                        ' as a timing line. "00:00:01.500 --> 00:00:03.000" gives a start of 1500.
+                        ' A line that holds "-->" and whose first space-separated token parses as a
+                        ' TimeSpan counts as a timing line. "00:00:01.500 --> 00:00:03.000" gives a start of 1500.
                         If Istime(ln.Trim) Then
                             oneCaption.Start = Intertime(Parsetime(ln.Trim))
                             skip = False
@@ -89,7 +89,11 @@ Public Class WebVttSrtLoader
 
                             Else
                                 If Not (webvtt And skip) Then
-                                    oneCaption.Caption = CleanCaption(ln.Trim())
+                                    If oneCaption.Caption <> "" Then
+                                        oneCaption.Caption += " " & CleanCaption(ln.Trim())
+                                    Else
+                                        oneCaption.Caption = CleanCaption(ln.Trim())
+                                    End If
                                     If webvtt Then
                                         capture = True
                                     End If
@@ -172,9 +176,9 @@ Public Class WebVttSrtLoader
     Private Function Istime(ByVal tid As String) As Boolean
         Try
 
-            If tid.Contains(":") Then
+            If tid.Contains(":") And tid.Contains("-->") Then
                 Dim tmp As String() = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim ts As TimeSpan = TimeSpan.Parse(tmp(0))
+                Dim ts As TimeSpan = TimeSpan.Parse(NormalizeTime(tmp(0)))
                 Return True
             End If
 
@@ -192,7 +196,7 @@ Public Class WebVttSrtLoader
 
             If tid.Contains(":") Then
                 Dim tmp As String() = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim ts As TimeSpan = TimeSpan.Parse(tmp(0))
+                Dim ts As TimeSpan = TimeSpan.Parse(NormalizeTime(tmp(0)))
                 Return ts
             End If
 
@@ -201,5 +205,13 @@ Public Class WebVttSrtLoader
             Err.Clear()
             Return New TimeSpan
         End Try
+    End Function
+
+    Private Function NormalizeTime(ByVal token As String) As String
+        Dim t As String = token.Replace(",", ".")
+        If t.Split(":"c).Length = 2 Then
+            t = "00:" & t
+        End If
+        Return t
     End Function
 End Class
