@@ -92,7 +92,7 @@ Public Class Samiloader
                     End If
                 End If
             Next
-            sami.Sort(Function(elementA As ICaptionCommand, elementB As ICaptionCommand) (elementA.Start < elementB.Start))
+            sami.Sort(Function(elementA As ICaptionCommand, elementB As ICaptionCommand) If(elementA.Start < elementB.Start, -1, If(elementA.Start > elementB.Start, 1, 0)))
 
         End Sub
         Private Function FindArtist(ByVal value As String) As String
@@ -230,9 +230,9 @@ Public Class Samiloader
                             If j > -1 Then
                                 Dim sstyle As String = value.Substring(h, j - h)
                                 Dim cssclass As New StyleClass
-                                If Not IsNothing(cssclass) Then
-                                    ' The indexer throws when the name is not in the sheet; the
-                                    ' outer Catch then returns only the styles found before it.
+                                If styles.ContainsKey(sstyle) Then
+                                    ' A name that is not in the sheet is skipped, so the class
+                                    ' and element styles are still looked up.
                                     cssclass = styles(sstyle)
                                     sc.Add(cssclass)
                                 End If
@@ -246,7 +246,7 @@ Public Class Samiloader
                                 If j > -1 Then
                                     Dim sstyle As String = value.Substring(h, j - h)
                                     Dim cssclass As New StyleClass
-                                    If Not IsNothing(cssclass) Then
+                                    If styles.ContainsKey(sstyle) Then
                                         cssclass = styles(sstyle)
                                         sc.Add(cssclass)
                                     End If
@@ -270,7 +270,7 @@ Public Class Samiloader
                                         Dim k As String = value.Substring(h, volgend - h)
 
                                         Dim cssclass As New StyleClass
-                                        If Not IsNothing(cssclass) Then
+                                        If styles.ContainsKey(k) Then
                                             cssclass = styles(k)
                                             sc.Add(cssclass)
                                         End If
@@ -411,9 +411,9 @@ Public Class Samiloader
                     csc.Css = q(1).ToString.Trim
                     ' handle styleclass
                     Dim x() As String = q(1).Split(";"c)
-                    ' Only declarations followed by ";" are read: in "color: red; font-size: 12pt"
-                    ' the last piece is skipped, so only color is kept.
-                    For s As Integer = 0 To x.Length - 2
+                    ' Every piece is read, so in "color: red; font-size: 12pt" the last
+                    ' declaration is kept too; an empty piece after a final ";" is skipped below.
+                    For s As Integer = 0 To x.Length - 1
                         Dim i As String = x(s).ToString
                         Try
                             ' A declaration with no ":" fails on p(1) and is skipped alone,
@@ -438,15 +438,14 @@ Public Class Samiloader
             ' create styles list
             For t As Integer = 0 To parts.Length - 2
                 Dim s() As String = parts(t).Split("{"c)
-                Dim classname As String = s(0).ToString.Remove(0, 1).Trim
+                Dim classname As String = s(0).ToString.Trim
                 Dim sc As StyleClass = GetCssClass(parts, classname)
                 ' A selector that matches no rule, or whose rule has no declarations, gives a
                 ' StyleClass without attributes and is not added.
                 If sc.Attributes.Count > 0 Then
-                    ' SortedList.Add throws on a duplicate name and nothing here catches it, so
-                    ' the whole load ends in ParseCaptionData's Catch; ".x" and "#x" both become
+                    ' A duplicate name replaces the earlier entry; ".x" and "#x" both become
                     ' the name "x" and collide.
-                    Me.Styles.Add(sc.Name, sc)
+                    Me.Styles(sc.Name) = sc
                 End If
             Next
 
