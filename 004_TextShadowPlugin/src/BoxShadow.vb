@@ -388,7 +388,7 @@ Public Class BoxShadow
             xdoc.Add(parent)
             xdoc.Save(Filename)
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -402,7 +402,10 @@ Public Class BoxShadow
             If Filename = "" Then MsgBox("You have not Set Filename") : Exit Sub
             ' The image is taken from the preview as it is now, before the XML is built. If
             ' capturing or encoding fails, Image is written empty.
-            Dim images As String = SetImageToBase64(CreateImage)
+            Dim images As String = String.Empty
+            Using img As Bitmap = CreateImage()
+                images = SetImageToBase64(img)
+            End Using
             Dim xdoc As New XDocument(New XDeclaration("1.0", "utf-8", Nothing))
             Dim parent As New XElement("Shadowitems")
 
@@ -421,7 +424,7 @@ Public Class BoxShadow
             xdoc.Add(parent)
             xdoc.Save(Filename)
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -486,7 +489,7 @@ Public Class BoxShadow
                 If getatribut <> "" Then ComboColor2.Text = getatribut
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         ' Reset outside the Try for the same reason. The preview and the Cssbuildt event are
         ' refreshed even when the file failed to load.
@@ -541,7 +544,7 @@ Public Class BoxShadow
                 If getatribut <> "" Then ComboColor2.Text = getatribut
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         loading = False
         Build()
@@ -598,7 +601,7 @@ Public Class BoxShadow
                 If getatribut <> "" Then ComboColor2.Text = getatribut
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
         loading = False
@@ -1487,7 +1490,9 @@ Public Class BoxShadow
 
 
             Dim rcBounds As Rectangle = _Canvas_Width
-            shadowimage = New Bitmap(rcBounds.Width, rcBounds.Height)
+            Dim newimage As Bitmap = New Bitmap(rcBounds.Width, rcBounds.Height)
+            shadowimage.Dispose()
+            shadowimage = newimage
 
             Dim vo As IViewObject = TryCast(Wb.Document.DomDocument, IViewObject)
             Using gr As Graphics = Graphics.FromImage(shadowimage)
