@@ -56,6 +56,7 @@ Public Class ComboColor
 
             For Index As Integer = 0 To HtmlColors.Count - 1
                 If HtmlColors(Index).ToLower.Trim.Contains(col.ToLower.Trim) Then
+                    Me.SelectedIndex = Index
                     Exit Sub
                 End If
             Next
