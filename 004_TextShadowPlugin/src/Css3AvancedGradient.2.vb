@@ -185,7 +185,7 @@ Partial Public Class Css3AvancedGradient
             ' The pattern allows one level of nested parentheses.
             ' "repeating-radial-gradient(circle, rgba(0,0,0,1) 0%, red 10%)" matches whole, but a
             ' deeper nesting is not matched.
-            Dim linear_gradient As String = "\brepeating-radial-gradient\(([^()]*|\([^()]*\))*\)"
+            Dim linear_gradient As String = "\brepeating-radial-gradient\(([^()]|\([^()]*\))*\)"
             sy.Lookup(s, linear_gradient)
 
             For Each th In sy.Found
@@ -198,7 +198,7 @@ Partial Public Class Css3AvancedGradient
             Next
             ' Found is cleared so the next lookup does not re-add earlier matches.
             sy.Found.Clear()
-            linear_gradient = "\brepeating-linear-gradient\(([^()]*|\([^()]*\))*\)"
+            linear_gradient = "\brepeating-linear-gradient\(([^()]|\([^()]*\))*\)"
             sy.Lookup(s, linear_gradient)
 
             For Each th In sy.Found
@@ -207,7 +207,7 @@ Partial Public Class Css3AvancedGradient
             Next
             sy.Found.Clear()
 
-            linear_gradient = "\bradial-gradient\(([^()]*|\([^()]*\))*\)"
+            linear_gradient = "\bradial-gradient\(([^()]|\([^()]*\))*\)"
             sy.Lookup(s, linear_gradient)
 
             For Each th In sy.Found
@@ -216,7 +216,7 @@ Partial Public Class Css3AvancedGradient
             Next
             sy.Found.Clear()
 
-            linear_gradient = "\blinear-gradient\(([^()]*|\([^()]*\))*\)"
+            linear_gradient = "\blinear-gradient\(([^()]|\([^()]*\))*\)"
             sy.Lookup(s, linear_gradient)
 
             For Each th In sy.Found
