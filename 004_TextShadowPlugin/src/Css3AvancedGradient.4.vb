@@ -59,11 +59,11 @@ Partial Public Class Css3AvancedGradient
                                     Dim g As New MSGradientStopsitem
                                     g.Color = gst
                                     ' This reads the last rgba segment. With no position after
-                                    ' ")", Parsecolorstop returns the alpha itself, so "1)" gives
-                                    ' "1" on both sides and no stop is set.
+                                    ' ")", Parsecolorstop returns the alpha itself, so a stop is
+                                    ' set only when text follows ")".
                                     Dim csp As String = Parsecolorstop(res(i + 3))
                                     Dim ep As String = res(i + 3).Replace(")", "")
-                                    If ep <> csp Then
+                                    If ep <> csp AndAlso res(i + 3).Split(New String() {")"}, StringSplitOptions.RemoveEmptyEntries).Count > 1 Then
                                         g.ColorStop = csp
                                     End If
                                     glinear.GradientStops.Add(g)
@@ -108,9 +108,9 @@ Partial Public Class Css3AvancedGradient
                                     Dim posf As String = String.Empty
                                     Select Case a.Count - 1
                                         Case 0
-                                            v = Double.Parse(a(0).Trim)
+                                            v = Double.Parse(a(0).Trim, Globalization.CultureInfo.InvariantCulture)
                                         Case 1
-                                            v = Double.Parse(a(0).Trim)
+                                            v = Double.Parse(a(0).Trim, Globalization.CultureInfo.InvariantCulture)
                                             posf = SizeFix(a(1))
                                     End Select
                                     ' Alpha 0..1 becomes 0..255 with rounding to even, e.g. 0.5
@@ -247,14 +247,14 @@ Partial Public Class Css3AvancedGradient
             Dim ddd = A.Split(New String() {")"}, StringSplitOptions.RemoveEmptyEntries)
             Select Case ddd.Count
                 Case 1
-                    Dim ns As Double = Double.Parse(Replace(A, ")", "", 1, -1, CompareMethod.Text).Trim)
+                    Dim ns As Double = Double.Parse(Replace(A, ")", "", 1, -1, CompareMethod.Text).Trim, Globalization.CultureInfo.InvariantCulture)
                     ap = 255 * ns
 
                 Case 2
-                    Dim tq As Double = Double.Parse(ddd(0))
+                    Dim tq As Double = Double.Parse(ddd(0), Globalization.CultureInfo.InvariantCulture)
                     ap = 255 * tq
                 Case 3
-                    Dim o As Double = Double.Parse(ddd(0))
+                    Dim o As Double = Double.Parse(ddd(0), Globalization.CultureInfo.InvariantCulture)
                     ap = 255 * o
                 ' No piece, e.g. A is just ")", leaves the colour opaque.
                 Case Else
