@@ -195,9 +195,10 @@ Partial Public Class Css3AvancedGradient
       ' from Copy both go through the same property.
       addtoend = True
       Css = My.Computer.Clipboard.GetText
-      addtoend = False
     Catch ex As Exception
 
+    Finally
+      addtoend = False
     End Try
   End Sub
 
