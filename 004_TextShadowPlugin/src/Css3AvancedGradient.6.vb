@@ -15,10 +15,14 @@ Partial Public Class Css3AvancedGradient
                 MsgBox("You have not Set Filename")
                 Exit Sub
             End If
-            Dim b64 As String = SetImageToBase64(CreateImage)
+            Dim b64 As String
+            Using pageImage As Bitmap = CreateImage()
+                b64 = SetImageToBase64(pageImage)
+            End Using
             Dim xd As XDocument = New XDocument(New XDeclaration("1.0", "utf-8", Nothing))
 
             Dim Gradientitems As XElement = New XElement("Gradientitems")
+            Gradientitems.Add(New XAttribute("Image", b64))
             For Each item As IGradient In gradlist
 
                 Dim Gradientitem As XElement = New XElement("item")
@@ -38,6 +42,7 @@ Partial Public Class Css3AvancedGradient
             xd.Add(Gradientitems)
             xd.Save(Filename)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -51,7 +56,9 @@ Partial Public Class Css3AvancedGradient
             b.Location = New Point(0, 0)
             b.Size = New Size(a.Width, a.Height)
             Dim r As Rectangle = b
-            bmp = New Bitmap(r.Width, r.Height)
+            Dim captured As New Bitmap(r.Width, r.Height)
+            bmp.Dispose()
+            bmp = captured
             Dim viewObject As IViewObject = TryCast(Wb.Document.DomDocument, IViewObject)
 
             Using g As Graphics = Graphics.FromImage(bmp)
@@ -136,7 +143,10 @@ Partial Public Class Css3AvancedGradient
 
             Dim xd As XDocument = New XDocument(New XDeclaration("1.0", "utf-8", Nothing))
             Dim El As XElement = New XElement("Gradientitem")
-            Dim base64Str = SetImageToBase64(CreateImage)
+            Dim base64Str As String
+            Using pageImage As Bitmap = CreateImage()
+                base64Str = SetImageToBase64(pageImage)
+            End Using
             ' All occurrences of the extension are removed, ignoring case, so "Sunset.GRADIENT"
             ' gives the title "Sunset".
             Dim title As String = Replace(Path.GetFileName(filename), Path.GetExtension(filename), "", 1, -1, CompareMethod.Text)
@@ -149,6 +159,7 @@ Partial Public Class Css3AvancedGradient
             xd.Add(El)
             xd.Save(filename)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -176,8 +187,8 @@ Partial Public Class Css3AvancedGradient
                 Dim a As XElement = xd.Elements.First
                 If a.HasAttributes Then
                     Dim css As String = String.Empty
-                    ' A file without a Css attribute makes Value throw; the Catch swallows it and
-                    ' the current gradient stays as it was.
+                    ' A file without a Css attribute makes Value throw; the Catch shows the message
+                    ' and the current gradient stays as it was.
                     css = a.Attribute("Css").Value
                     ' Empty Css is ignored so loading a blank item keeps the current gradients.
                     If (Not (css = "")) Then
@@ -186,7 +197,7 @@ Partial Public Class Css3AvancedGradient
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -385,8 +396,9 @@ Partial Public Class Css3AvancedGradient
 
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         Try
-            Dim about As New FrmAbout()
-            about.ShowDialog(Me)
+            Using about As New FrmAbout()
+                about.ShowDialog(Me)
+            End Using
         Catch ex As Exception
 
         End Try
