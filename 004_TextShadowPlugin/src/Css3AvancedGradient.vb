@@ -126,11 +126,11 @@ Partial Public Class Css3AvancedGradient
     ''' </summary>
     Public Sub loadTemplates()
         Try
-            ' Any exception from loading the templates is discarded and the call returns normally.
-            ' Callers get no signal that templates failed to load.
+            ' Any exception from loading the templates is passed on to the caller,
+            ' so callers are told when templates failed to load.
             GradientEffectsview1.Loadimages()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
