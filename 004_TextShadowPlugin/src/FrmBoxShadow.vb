@@ -36,7 +36,7 @@ Public Class FrmBoxShadow
             Me.Effectimages1.EffectsPath = Path
             Me.Effectimages1.Loadimages()
         Catch ex As Exception
-
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -44,18 +44,18 @@ Public Class FrmBoxShadow
         Try
             Me.BoxShadow1.Open(doc)
         Catch ex As Exception
-
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            ' If the assignment throws, Close is skipped and the dialog stays open with the
-            ' selection unchanged.
+            ' If the assignment throws, Close is skipped, the error is shown and the dialog stays
+            ' open with the selection unchanged.
             Me.editor.SelectedText = Me.BoxShadow1.CurrentShadow
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -65,15 +65,16 @@ Public Class FrmBoxShadow
             If Not Directory.Exists(Path) Then
                 Directory.CreateDirectory(Path)
             End If
-            Dim fd As New OpenFileDialog
-            fd.FileName = ""
-            fd.Filter = "BoxShadow item|*.boxshadow"
-            fd.InitialDirectory = Path
-            If fd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                Me.BoxShadow1.Open(fd.FileName)
-            End If
+            Using fd As New OpenFileDialog
+                fd.FileName = ""
+                fd.Filter = "BoxShadow item|*.boxshadow"
+                fd.InitialDirectory = Path
+                If fd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                    Me.BoxShadow1.Open(fd.FileName)
+                End If
+            End Using
         Catch ex As Exception
-
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -84,26 +85,28 @@ Public Class FrmBoxShadow
                 Directory.CreateDirectory(Path)
             End If
 
-            Dim fd As New SaveFileDialog
-            fd.Filter = "Shadow item|*.boxshadow"
-            fd.FileName = ""
-            fd.OverwritePrompt = True
-            fd.InitialDirectory = Path
+            Using fd As New SaveFileDialog
+                fd.Filter = "Shadow item|*.boxshadow"
+                fd.FileName = ""
+                fd.OverwritePrompt = True
+                fd.InitialDirectory = Path
 
-            If fd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                ' Saved files use the .boxshadow extension, which matches the picker's
-                ' FileExtension.
-                Me.BoxShadow1.SaveWithImage(fd.FileName)
-            End If
+                If fd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                    ' Saved files use the .boxshadow extension, which matches the picker's
+                    ' FileExtension.
+                    Me.BoxShadow1.SaveWithImage(fd.FileName)
+                End If
+            End Using
         Catch ex As Exception
-
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         Try
-            Dim frmAbout As New FrmAbout
-            frmAbout.ShowDialog(Me)
+            Using frmAbout As New FrmAbout
+                frmAbout.ShowDialog(Me)
+            End Using
         Catch ex As Exception
 
         End Try
