@@ -9,10 +9,11 @@ Public Class FrmShadow
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             ' Close runs only if the assignment succeeds. On any exception, including a Nothing
-            ' editor, the form stays open and the error is swallowed.
+            ' editor, the form stays open and the error is shown.
             editor.SelectedText = Me.Shadow1.CurrentShadow
             Me.Close()
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -35,6 +36,7 @@ Public Class FrmShadow
         Try
             Me.Shadow1.Open(doc)
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -48,21 +50,23 @@ Public Class FrmShadow
             Me.Effectimages1.EffectsPath = effectpath
             Me.Effectimages1.Loadimages()
         Catch ex As Exception
-
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
         Try
             Dim path As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "ZalnoRex\Simple Html to Nws\TextShadows")
             If Not IO.Directory.Exists(path) Then IO.Directory.CreateDirectory(path)
-            Dim dia As New OpenFileDialog
-            dia.FileName = ""
-            dia.Filter = "Shadow item|*.txtshadow"
-            dia.InitialDirectory = path
-            If dia.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                Me.Shadow1.Open(dia.FileName)
-            End If
+            Using dia As New OpenFileDialog
+                dia.FileName = ""
+                dia.Filter = "Shadow item|*.txtshadow"
+                dia.InitialDirectory = path
+                If dia.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                    Me.Shadow1.Open(dia.FileName)
+                End If
+            End Using
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -70,17 +74,19 @@ Public Class FrmShadow
         Try
             Dim path As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "ZalnoRex\Simple Html to Nws\TextShadows")
             If Not IO.Directory.Exists(path) Then IO.Directory.CreateDirectory(path)
-            Dim dia As New SaveFileDialog
-            dia.Filter = "Shadow item|*.txtshadow"
-            dia.FileName = ""
-            dia.OverwritePrompt = True
-            dia.InitialDirectory = path
-            If dia.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                ' The dialog has already confirmed any overwrite, so SaveWithImage gets a path the
-                ' user accepted.
-                Me.Shadow1.SaveWithImage(dia.FileName)
-            End If
+            Using dia As New SaveFileDialog
+                dia.Filter = "Shadow item|*.txtshadow"
+                dia.FileName = ""
+                dia.OverwritePrompt = True
+                dia.InitialDirectory = path
+                If dia.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                    ' The dialog has already confirmed any overwrite, so SaveWithImage gets a path
+                    ' the user accepted.
+                    Me.Shadow1.SaveWithImage(dia.FileName)
+                End If
+            End Using
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -132,8 +138,9 @@ Public Class FrmShadow
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         Try
-            Dim frm As New FrmAbout
-            frm.ShowDialog(Me)
+            Using frm As New FrmAbout
+                frm.ShowDialog(Me)
+            End Using
         Catch ex As Exception
 
         End Try
