@@ -125,7 +125,7 @@ Public Class MSLineargradient
                 ' Alpha is scaled from 0-255 to 0-1 and rounded to two places, so 128 becomes 0.5.
                 ' Any comma is turned into a dot so the CSS number parses under cultures with a
                 ' decimal comma.
-                cscode += "rgba(" + GradientStops(i).Color.R.ToString + "," + GradientStops(i).Color.G.ToString + "," + GradientStops(i).Color.B.ToString + "," + Math.Round(GradientStops(i).Color.A / 255, 2).ToString.Replace(",", ".") + ")"
+                cscode += "rgba(" + GradientStops(i).Color.R.ToString + "," + GradientStops(i).Color.G.ToString + "," + GradientStops(i).Color.B.ToString + "," + Math.Round(GradientStops(i).Color.A / 255, 2).ToString(System.Globalization.CultureInfo.InvariantCulture).Replace(",", ".") + ")"
                 ' A stop with no position gets no percentage, so CSS spaces it out on its own.
                 If GradientStops(i).ColorStop <> "" Then
                     cscode += " " + GradientStops(i).ColorStop + "%"
@@ -154,13 +154,8 @@ Public Class MSLineargradient
     End Sub
 
     Public Sub New()
-        Try
-            ' This sets the culture of the whole calling thread, not just this object, so numbers
-            ' format with a dot. A failure is ignored and the thread keeps its culture.
-            System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.GetCultureInfo("en-US")
-        Catch ex As Exception
-
-        End Try
+        ' The calling thread keeps its culture; ToString formats numbers with the invariant
+        ' culture so they use a dot.
 
     End Sub
 End Class
