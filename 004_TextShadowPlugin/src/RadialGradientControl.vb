@@ -235,7 +235,10 @@ Public Class GradientStopsitem
 
                 Dim rectangle1 As Rectangle = New Rectangle(1, 1, 70, 70)
                 graphics1.FillRectangle(solidBrush1, 0, 0, 70, 70)
+                graphics1.Dispose()
+                solidBrush1.Dispose()
 
+                If _img IsNot Nothing Then _img.Dispose()
                 _img = graphicsImage
 
             End If
@@ -356,7 +359,9 @@ Public Class PropertyComparer(Of T)
         Dim result As Integer
 
         ' If values implement IComparable
-        If TypeOf xValue Is IComparable Then
+        If xValue Is Nothing Then
+            result = If(yValue Is Nothing, 0, -1)
+        ElseIf TypeOf xValue Is IComparable Then
             ' ColorStop is a String, so stops sort as text: "100" comes before "20".
             result = DirectCast(xValue, IComparable).CompareTo(yValue)
 
@@ -366,7 +371,7 @@ Public Class PropertyComparer(Of T)
 
          ' Values don't implement IComparable and are not equivalent, so compare as string values
         Else
-            result = xValue.ToString().CompareTo(yValue.ToString())
+            result = xValue.ToString().CompareTo(Convert.ToString(yValue))
         End If
 
         Return result
