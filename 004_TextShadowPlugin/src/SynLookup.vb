@@ -29,9 +29,10 @@ Public Class SynLookup
                 _Found.Add(result)
             Next
         Catch ex As Exception
+            Throw
         End Try
-        ' After an invalid pattern or a matching error, the list holds only the matches added
-        ' before the failure.
+        ' An invalid pattern or a matching error is passed on to the caller instead of
+        ' returning a partial list.
         Return _Found
     End Function
     ''' <summary>
