@@ -18,10 +18,10 @@ Public Class flyoutwithdrop
             Return FlyoutColor1.R
         End Get
         Set(ByVal value As Integer)
-            ' Only "R" is raised here, even though HtmlColor and CurrentColor are read from the
+            ' Raised with no name, since HtmlColor and CurrentColor are read from the
             ' same editor.
             FlyoutColor1.R = value
-            NotifyPropertyChanged("R")
+            NotifyPropertyChanged()
         End Set
     End Property
 
@@ -31,7 +31,7 @@ Public Class flyoutwithdrop
         End Get
         Set(ByVal value As Integer)
             FlyoutColor1.G = value
-            NotifyPropertyChanged("G")
+            NotifyPropertyChanged()
         End Set
     End Property
 
@@ -41,7 +41,7 @@ Public Class flyoutwithdrop
         End Get
         Set(ByVal value As Integer)
             FlyoutColor1.B = value
-            NotifyPropertyChanged("B")
+            NotifyPropertyChanged()
         End Set
     End Property
 
@@ -51,7 +51,7 @@ Public Class flyoutwithdrop
         End Get
         Set(ByVal value As String)
             FlyoutColor1.HtmlColor = value
-            NotifyPropertyChanged("HtmlColor")
+            NotifyPropertyChanged()
         End Set
     End Property
 
@@ -66,6 +66,7 @@ Public Class flyoutwithdrop
     Private Sub cmb_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles cmb.DrawItem
 
         Dim cb As ComboBox = DirectCast(sender, ComboBox)
+        If e.Index < 0 OrElse e.Index >= WebColors.Count Then Return
         ' WebColors and HtmlColors are filled in the same sorted order and HtmlColors is the
         ' combo's data source, so e.Index picks the swatch color matching the drawn item.
         Dim c As Color = WebColors(e.Index)
