@@ -20,6 +20,7 @@ Public Class FrmGradient
             Css3AvancedGradient1.Template = GradientEffectsview.EffectTemplate.All
             Css3AvancedGradient1.loadTemplates()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
     End Sub
@@ -34,6 +35,7 @@ Public Class FrmGradient
             editor.SelectedText = Css3AvancedGradient1.Css
             Me.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
     End Sub
