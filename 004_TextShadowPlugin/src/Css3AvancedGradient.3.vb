@@ -106,12 +106,12 @@ Partial Public Class Css3AvancedGradient
 
                             Dim msGradient As New MSGradientStopsitem
                             msGradient.Color = c
-                            ' The stop is attached only when Parsecolorstop returns something
-                            ' other than the piece with ")" removed. Otherwise the colour is added
-                            ' without a ColorStop.
+                            ' The stop is attached only when text follows ")" and Parsecolorstop
+                            ' returns something other than the piece with ")" removed. Otherwise
+                            ' the colour is added without a ColorStop.
                             Dim chk1 As String = sArr(i + 3).Replace(")", "")
 
-                            If chk1 <> stoptmp Then
+                            If chk1 <> stoptmp AndAlso sArr(i + 3).Split(New String() {")"}, StringSplitOptions.RemoveEmptyEntries).Count > 1 Then
                                 msGradient.ColorStop = stoptmp
                             Else
                                 'not have propper stop
@@ -173,9 +173,9 @@ Partial Public Class Css3AvancedGradient
                             Dim ch As String = String.Empty
                             Select Case alpha.Count - 1
                                 Case Is = 0
-                                    alphavalue = Double.Parse(alpha(0).Trim)
+                                    alphavalue = Double.Parse(alpha(0).Trim, Globalization.CultureInfo.InvariantCulture)
                                 Case Is = 1
-                                    alphavalue = Double.Parse(alpha(0).Trim)
+                                    alphavalue = Double.Parse(alpha(0).Trim, Globalization.CultureInfo.InvariantCulture)
                                     ch = SizeFix(alpha(1))
                             End Select
                             ' The CSS alpha runs from 0 to 1 and is scaled to 0–255. For example,
@@ -272,7 +272,7 @@ Partial Public Class Css3AvancedGradient
                                 msGradient.Color = c
                                 Dim chk1 As String = sArr(i + 3).Replace(")", "")
 
-                                If chk1 <> stoptmp Then
+                                If chk1 <> stoptmp AndAlso sArr(i + 3).Split(New String() {")"}, StringSplitOptions.RemoveEmptyEntries).Count > 1 Then
                                     msGradient.ColorStop = stoptmp
                                 Else
                                     'not have propper stop
