@@ -479,7 +479,7 @@ Public Class Shadow
             xdoc.Add(xel)
             xdoc.Save(Filename)
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -502,7 +502,9 @@ Public Class Shadow
                 Exit Sub
             End If
             ' Captured from the page currently loaded in Wb, before the XML is built.
-            imgstr = SetImageToBase64(CreateImage)
+            Using img As Bitmap = CreateImage()
+                imgstr = SetImageToBase64(img)
+            End Using
             xdoc = New XDocument(New XDeclaration("1.0", "utf-8", Nothing))
 
             xel = New XElement("Shadowitems")
@@ -528,7 +530,7 @@ Public Class Shadow
             xdoc.Add(xel)
             xdoc.Save(Filename)
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -607,7 +609,7 @@ Public Class Shadow
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         ' Runs even after a failure, so the preview shows whatever was loaded.
         loading = False
@@ -744,7 +746,7 @@ Public Class Shadow
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         loading = False
         Build()
@@ -1761,7 +1763,9 @@ Public Class Shadow
             Dim destRect As New Rectangle With {.Location = New Point(0, 0), .Size = New Size(bSize.Width, bSize.Height)}
             Dim docRect As Rectangle = destRect
 
-            bmp = New Bitmap(docRect.Width, docRect.Height)
+            Dim captured As New Bitmap(docRect.Width, docRect.Height)
+            bmp.Dispose()
+            bmp = captured
             Dim ieDocument = TryCast(Wb.Document.DomDocument, IViewObject)
             Using bitmapGraphics = System.Drawing.Graphics.FromImage(bmp)
                 Dim hdc = bitmapGraphics.GetHdc()
