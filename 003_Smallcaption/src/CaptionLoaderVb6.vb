@@ -120,7 +120,7 @@ Public Class CaptionLoaderVb6
             AddHandler Me.CaptionLoaded, AddressOf VB6FormOrClassEvent.CaptionLoaded
 
         Catch vbE As Exception
-            WriteLine(vbE.Message)
+            System.Diagnostics.Debug.WriteLine(vbE.Message)
 
         End Try
 
@@ -135,7 +135,7 @@ Public Class CaptionLoaderVb6
             RemoveHandler Me.CaptionLoaded, AddressOf VB6FormOrClassEvent.CaptionLoaded
 
         Catch vbE As Exception
-            WriteLine(vbE.Message)
+            System.Diagnostics.Debug.WriteLine(vbE.Message)
 
         End Try
 

@@ -238,14 +238,14 @@ Public Class CaptionLoaderVb6
             vb6Handlers(VB6FormOrClassEvent) = AddressOf VB6FormOrClassEvent.CaptionLoaded
             AddHandler Me.CaptionLoaded, vb6Handlers(VB6FormOrClassEvent)
         Catch ex As Exception
-            WriteLine(ex.Message)
+            System.Diagnostics.Debug.WriteLine(ex.Message)
         End Try
     End Sub
     Public Sub RemoveEventHandler(VB6FormOrClassEvent As Object)
         Try
             If vb6Handlers.ContainsKey(VB6FormOrClassEvent) Then RemoveHandler Me.CaptionLoaded, vb6Handlers(VB6FormOrClassEvent)
         Catch ex As Exception
-            WriteLine(ex.Message)
+            System.Diagnostics.Debug.WriteLine(ex.Message)
         End Try
     End Sub
 

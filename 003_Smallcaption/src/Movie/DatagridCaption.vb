@@ -105,7 +105,7 @@ Public Class DatagridCaption
             AddHandler CellClicked, vb6Clicked(VB6FormOrClassEvent)
             AddHandler CaptionLoaded, vb6Loaded(VB6FormOrClassEvent)
         Catch ex As Exception
-            WriteLine(ex.Message)
+            System.Diagnostics.Debug.WriteLine(ex.Message)
         End Try
     End Sub
 
@@ -114,7 +114,7 @@ Public Class DatagridCaption
             If vb6Clicked.ContainsKey(VB6FormOrClassEvent) Then RemoveHandler CellClicked, vb6Clicked(VB6FormOrClassEvent)
             If vb6Loaded.ContainsKey(VB6FormOrClassEvent) Then RemoveHandler CaptionLoaded, vb6Loaded(VB6FormOrClassEvent)
         Catch ex As Exception
-            WriteLine(ex.Message)
+            System.Diagnostics.Debug.WriteLine(ex.Message)
         End Try
     End Sub
     Public ReadOnly Property Hwnd As Integer
