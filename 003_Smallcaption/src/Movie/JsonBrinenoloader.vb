@@ -14,11 +14,10 @@ Public Class JsonBrinenoloader
             Me.Sami.Clear()
             Dim st As String = data.ReadToEnd
             If st.ToLower.Trim.StartsWith("processlyricproxyresponse({""status"":") Then
-                ' Every "(" and ")" is removed, so caption text in this layout loses its
-                ' parentheses too.
-                st = st.Substring(st.IndexOf("("))
-                st = st.Replace("(", "")
-                st = st.Replace(")", "")
+                ' Only the wrapper's first "(" and last ")" are removed, so caption text in this
+                ' layout keeps its parentheses.
+                st = st.Substring(st.IndexOf("(") + 1)
+                st = st.Substring(0, st.LastIndexOf(")"))
                 Dim jss As New JavaScriptSerializer()
                 Dim Myobject As Object = jss.DeserializeObject(st)
                 Dim jsoncaptions As Object = Myobject.Item("response")
