@@ -106,8 +106,8 @@ Public Class LrcLoader
             Timedlines.Clear()
             sami.Clear()
 
-            ' Lines are split on CRLF only.
-            Dim lines = value.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+            ' Lines are split on CRLF or LF.
+            Dim lines = value.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
 
             For Each eachline As String In lines
                 If Not eachline.StartsWith("[") Then Continue For
@@ -116,9 +116,9 @@ Public Class LrcLoader
 
 
             For Each eachline As String In rawLines
-                ' Only lines that start with "[0" count as timed. Tag lines such as [ar: and [ti:
-                ' stay only in rawLines.
-                If Not eachline.StartsWith("[0") Then Continue For
+                ' Only lines whose first tag begins with a digit count as timed. Tag lines such as
+                ' [ar: and [ti: stay only in rawLines.
+                If eachline.Length < 2 OrElse Not Char.IsDigit(eachline(1)) Then Continue For
                 Timedlines.Add(eachline)
             Next
 
