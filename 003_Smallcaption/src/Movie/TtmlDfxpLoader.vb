@@ -22,9 +22,10 @@ Public Class TtmlDfxpLoader
             ' namespace, or the empty namespace when the root has none.
             Dim xns As XNamespace = xdoc.Root.DescendantsAndSelf _
                 .Select(Function(x As XElement) x.Name.Namespace).First
-            ' Each fallback runs only when the one before it found no paragraphs. An exception in
-            ' any parse (a paragraph without "begin", a time TimeSpan.Parse rejects, a duplicate
-            ' style id) jumps straight to the Catch, so the later fallbacks are skipped.
+            ' Each fallback runs only when the one before it found no paragraphs. The first two
+            ' skip a paragraph without a readable "begin"; any other exception (an "end" or "dur"
+            ' TimeSpan.Parse rejects, a duplicate style id) jumps straight to the Catch, so the
+            ' later fallbacks are skipped.
             Sami = ParseCaptions(xdoc, xns)
             If Sami.Count <= 0 Then
                 Sami = ParseCaptions(xdoc)
@@ -96,6 +97,7 @@ Public Class TtmlDfxpLoader
         ' This is a deferred query: every enumeration parses the times again and builds new
         ' CaptionCommand objects. Only the objects held in toList get styled and returned.
         Dim Captions As IEnumerable(Of ICaptionCommand) = (From item In xdoc.Descendants(ns + "body").Descendants(ns + "div").Descendants(ns + "p") _
+                       Where item.Attribute("begin") IsNot Nothing AndAlso TimeSpan.TryParse(item.Attribute("begin").Value, Nothing) _
                        Select New CaptionCommand With { _
                         .Caption = item.Value, _
                         .Start = Intertime(System.TimeSpan.Parse(item.Attribute("begin").Value.ToString)), _
@@ -123,8 +125,8 @@ Public Class TtmlDfxpLoader
             Next
         End If
 
-        ' A paragraph without "begin", or with a time TimeSpan.Parse cannot read, throws here,
-        ' outside the Try. The exception reaches ParseCaptionData's Catch.
+        ' A paragraph without "begin", or with a begin TimeSpan.Parse cannot read, was skipped
+        ' above; an unreadable "end" or "dur" still throws here, outside the Try.
         Dim toList = Captions.ToList
 
         Try
@@ -164,6 +166,7 @@ Public Class TtmlDfxpLoader
         ' Same as the namespaced parse, but with the namespace fixed. The result is not sorted
         ' here.
         Dim Captions As IEnumerable(Of ICaptionCommand) = (From item In xdoc.Descendants(XName.[Get]("body", "http://www.w3.org/2006/10/ttaf1")).Descendants(XName.[Get]("div", "http://www.w3.org/2006/10/ttaf1")).Descendants(XName.[Get]("p", "http://www.w3.org/2006/10/ttaf1")) _
+                       Where item.Attribute("begin") IsNot Nothing AndAlso TimeSpan.TryParse(item.Attribute("begin").Value, Nothing) _
                        Select New CaptionCommand With { _
                         .Caption = item.Value, _
                         .Start = Intertime(System.TimeSpan.Parse(item.Attribute("begin").Value.ToString)), _
