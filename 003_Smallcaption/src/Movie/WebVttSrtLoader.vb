@@ -148,9 +148,9 @@ Public Class WebVttSrtLoader
     End Function
     Private Function Istime(ByVal tid As String) As Boolean
         Try
-            If tid.Contains(":") Then
+            If tid.Contains(":") And tid.Contains("-->") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                Dim post As TimeSpan = TimeSpan.Parse(If(seper(0).Split(":"c).Length = 2, "00:", "") & seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                 Return True
             Else
                 Return False
@@ -165,7 +165,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                Dim post As TimeSpan = TimeSpan.Parse(If(seper(0).Split(":"c).Length = 2, "00:", "") & seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                 Return post
             Else
                 Return New TimeSpan()
@@ -182,7 +182,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(seper(2).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                Dim post As TimeSpan = TimeSpan.Parse(If(seper(2).Split(":"c).Length = 2, "00:", "") & seper(2).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                 Return post
             Else
                 Return New TimeSpan()
