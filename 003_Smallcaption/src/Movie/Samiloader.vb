@@ -223,9 +223,9 @@ Public Class Samiloader
                             If CDbl(idEnd) > -1 Then
                                 Dim idName As String = value.Substring(idIdx, CInt(CDbl(idEnd) - idIdx))
                                 Dim style As New StyleClass
-                                If Not IsNothing(style) Then
-                                    ' A name missing from styles throws. The outer Catch then
-                                    ' returns only the styles collected so far.
+                                If styles.ContainsKey(idName) Then
+                                    ' A name missing from styles is skipped, so the class and
+                                    ' element styles are still looked up.
                                     style = CType(styles(idName), StyleClass)
                                     result.Add(style)
                                 End If
@@ -238,7 +238,7 @@ Public Class Samiloader
                                 If CDbl(idEnd) > -1 Then
                                     Dim idName As String = value.Substring(idIdx, CInt(CDbl(idEnd) - idIdx))
                                     Dim style As New StyleClass
-                                    If Not IsNothing(style) Then
+                                    If styles.ContainsKey(idName) Then
                                         style = CType(styles(idName), StyleClass)
                                         result.Add(style)
                                     End If
@@ -258,7 +258,7 @@ Public Class Samiloader
                                     If spacePos > -1 Then
                                         Dim idName As String = value.Substring(idIdx, spacePos - idIdx)
                                         Dim style As New StyleClass
-                                        If Not IsNothing(style) Then
+                                        If styles.ContainsKey(idName) Then
                                             style = CType(styles(idName), StyleClass)
                                             result.Add(style)
                                         End If
@@ -397,9 +397,9 @@ Public Class Samiloader
                     End If
                     style.Css = NameRulesArray(1).ToString.Trim
                     Dim otherRulesArray As String() = NameRulesArray(1).Split(New [Char]() {";"c})
-                    ' Length-2 drops the text after the last ";", so "color:red;size:12pt" keeps
-                    ' only color.
-                    For ii As Integer = 0 To otherRulesArray.Length - 2
+                    ' Every piece is read, so "color:red;size:12pt" keeps both; the empty piece
+                    ' after a final ";" has no ":" and is skipped below.
+                    For ii As Integer = 0 To otherRulesArray.Length - 1
                         Dim attribsArray As String = otherRulesArray(ii).ToString
                         ' A declaration without ":" fails on val(1) and is skipped.
                         Try
@@ -432,9 +432,9 @@ Public Class Samiloader
                 ' GetCssClass returns an empty StyleClass when no selector matches, so only
                 ' matched rules with at least one attribute are stored.
                 If stylec.Attributes.Count > 0 Then
-                    ' Keys are names without "." or "#". A repeated name makes Add throw, and with
-                    ' no handler here the whole load ends in ParseCaptionData's Catch.
-                    Styles.Add(stylec.Name, stylec)
+                    ' Keys are names without "." or "#". A repeated name replaces the earlier
+                    ' entry, so ".x" and "#x" leave only the later rule.
+                    Styles(stylec.Name) = stylec
                 End If
             Next
         End Sub
