@@ -163,6 +163,20 @@ Public Class CaptionTests
         Assert.Equal("", Load(Temp("WEBVTT")))
     End Sub
 
+    ' Text that a loader used to drop or misread: LRC with LF line ends and minutes from 10, a SAMI
+    ' ID missing from the sheet, a rule without a final ";" and a repeated rule, a TTML p without
+    ' begin, WebVTT times without hours and a text line that starts with a time, parentheses in
+    ' proxy JSON text.
+    <Theory>
+    <InlineData("[ar:A]" & vbLf & "[00:01.00]A" & vbLf & "[10:00.00]B" & vbLf, "1000-600000 A|600000-601500 B")>
+    <InlineData("<SAMI>" & vbCrLf & "<STYLE><!--" & vbCrLf & "P { color: white }" & vbCrLf & ".EN { Name: Old; }" & vbCrLf & ".EN { Name: English; lang: en-US }" & vbCrLf & "--></STYLE>" & vbCrLf & "<BODY>" & vbCrLf & "<SYNC Start=1000><P Class=EN ID=none>Hi</P>" & vbCrLf & "</BODY></SAMI>", "1000-2500 Hi{en-US,Old}{white}")>
+    <InlineData("<tt xmlns=""http://www.w3.org/ns/ttml""><body><div><p>No time</p><p begin=""00:00:03.000"" end=""00:00:04.000"">World</p></div></body></tt>", "3000-4000 World")>
+    <InlineData("WEBVTT" & vbCrLf & vbCrLf & "00:01.000 --> 00:02.000" & vbCrLf & "12:30 we meet" & vbCrLf, "1000-2000 12:30 we meet")>
+    <InlineData("processLyricProxyResponse({""status"":""ok"",""response"":[{""Start"":1000,""Caption"":""Hi (laughs)""}]})", "1000-2500 Hi (laughs)")>
+    Public Sub LoadersKeepWhatTheyUsedToDrop(ByVal text As String, ByVal expected As String)
+        Assert.Equal(expected, Load(Temp(text)))
+    End Sub
+
     <Fact>
     Public Sub JsonStartLayoutKeepsAnItemWithoutEndAndSortsByStart()
         Assert.Equal("1000-3000 A|3000-4000 B", Load(Temp("[{""start"":3.0,""end"":4.0,""text"":""B""},{""start"":1.0,""text"":""A""}]")))

@@ -22,6 +22,8 @@ Public Class GradientTests
     <InlineData("radial-gradient(closest-side at center", "")>
     <InlineData("radial-gradient(farthest-corner at left top", "")>
     <InlineData("radial-gradient(circle at center left", "")>
+    <InlineData("linear-gradient(to right,rgba(255,0,0,0.5),rgba(0,0,255,1))", "")>
+    <InlineData("radial-gradient(circle at center,rgba(255,0,0,0.5)", "")>
     Public Sub GradientCssRoundTrip(ByVal css As String, ByVal expected As String)
         If css.Contains("radial") Then css &= Stops : expected &= If(expected = "", "", Stops)
         Using gradient As New Css3AvancedGradient()

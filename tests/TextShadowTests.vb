@@ -75,6 +75,7 @@ Public Class TextShadowTests
                 target.Open(file)
                 Assert.Equal(source.CurrentShadow, target.CurrentShadow)
                 Assert.NotNull(New ImageTool().byteArrayToImage(Convert.FromBase64String(XDocument.Load(file).Root.Attribute("Image").Value)))
+                Assert.ThrowsAny(Of IOException)(Sub() source.SaveWithImage(Path.Combine(file, "x.txtshadow")))
             End Using
         Finally
             IO.File.Delete(file)
