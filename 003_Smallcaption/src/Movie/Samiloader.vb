@@ -219,9 +219,9 @@ Public Class Samiloader
                         If idIdx > -1 Then
                             ' 5 is the length of " id=" plus a quote.
                             idIdx += 5
-                            Dim idEnd As String = CStr(value.ToLower.IndexOf("""", idIdx))
-                            If CDbl(idEnd) > -1 Then
-                                Dim idName As String = value.Substring(idIdx, CInt(CDbl(idEnd) - idIdx))
+                            Dim idEnd As Integer = value.ToLower.IndexOf("""", idIdx)
+                            If idEnd > -1 Then
+                                Dim idName As String = value.Substring(idIdx, idEnd - idIdx)
                                 Dim style As New StyleClass
                                 If styles.ContainsKey(idName) Then
                                     ' A name missing from styles is skipped, so the class and
@@ -234,9 +234,9 @@ Public Class Samiloader
                             idIdx = value.ToLower.IndexOf(" id='", idx)
                             If idIdx > -1 Then
                                 idIdx += 5
-                                Dim idEnd As String = CStr(value.ToLower.IndexOf("'", idIdx))
-                                If CDbl(idEnd) > -1 Then
-                                    Dim idName As String = value.Substring(idIdx, CInt(CDbl(idEnd) - idIdx))
+                                Dim idEnd As Integer = value.ToLower.IndexOf("'", idIdx)
+                                If idEnd > -1 Then
+                                    Dim idName As String = value.Substring(idIdx, idEnd - idIdx)
                                     Dim style As New StyleClass
                                     If styles.ContainsKey(idName) Then
                                         style = CType(styles(idName), StyleClass)
@@ -269,9 +269,9 @@ Public Class Samiloader
                         If classIdx > -1 Then
                             ' 8 is the length of " class=" plus a quote.
                             classIdx += 8
-                            Dim classEnd As String = CStr(value.ToLower.IndexOf("""", classIdx))
-                            If CDbl(classEnd) > -1 Then
-                                Dim className As String = value.Substring(classIdx, CInt(CDbl(classEnd) - classIdx))
+                            Dim classEnd As Integer = value.ToLower.IndexOf("""", classIdx)
+                            If classEnd > -1 Then
+                                Dim className As String = value.Substring(classIdx, classEnd - classIdx)
                                 Dim style As New StyleClass
                                 If Not IsNothing(style) Then
                                     style = CType(styles(className), StyleClass)
@@ -282,9 +282,9 @@ Public Class Samiloader
                             classIdx = value.ToLower.IndexOf(" class='", idx)
                             If classIdx > -1 Then
                                 classIdx += 8
-                                Dim classEnd As String = CStr(value.ToLower.IndexOf("'", classIdx))
-                                If CDbl(classEnd) > -1 Then
-                                    Dim className As String = value.Substring(classIdx, CInt(CDbl(classEnd) - classIdx))
+                                Dim classEnd As Integer = value.ToLower.IndexOf("'", classIdx)
+                                If classEnd > -1 Then
+                                    Dim className As String = value.Substring(classIdx, classEnd - classIdx)
                                     Dim style As New StyleClass
                                     If Not IsNothing(style) Then
                                         style = CType(styles(className), StyleClass)
