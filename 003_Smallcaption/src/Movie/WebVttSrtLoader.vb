@@ -150,7 +150,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") And tid.Contains("-->") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(If(seper(0).Split(":"c).Length = 2, "00:", "") & seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                Dim post As TimeSpan = ParseCueTime(seper(0))
                 Return True
             Else
                 Return False
@@ -165,7 +165,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(If(seper(0).Split(":"c).Length = 2, "00:", "") & seper(0).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                Dim post As TimeSpan = ParseCueTime(seper(0))
                 Return post
             Else
                 Return New TimeSpan()
@@ -182,7 +182,7 @@ Public Class WebVttSrtLoader
         Try
             If tid.Contains(":") Then
                 Dim seper() As String = tid.Split(" ".ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                Dim post As TimeSpan = TimeSpan.Parse(If(seper(2).Split(":"c).Length = 2, "00:", "") & seper(2).Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                Dim post As TimeSpan = ParseCueTime(seper(2))
                 Return post
             Else
                 Return New TimeSpan()
@@ -191,6 +191,13 @@ Public Class WebVttSrtLoader
             Err.Clear()
             Return New TimeSpan()
         End Try
+    End Function
+    ''' <summary>
+    ''' Reads a cue time with a comma or dot before the milliseconds; a WebVTT time without hours,
+    ''' such as "00:01.000", gets "00:" put in front.
+    ''' </summary>
+    Private Function ParseCueTime(ByVal token As String) As TimeSpan
+        Return TimeSpan.Parse(If(token.Split(":"c).Length = 2, "00:", "") & token.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
     End Function
 End Class
 End Namespace
