@@ -177,6 +177,16 @@ Public Class CaptionTests
         Assert.Equal(expected, Load(Temp(text)))
     End Sub
 
+    ' Text a parser cannot read reaches its caller as an error: a TTML end in offset time, a SAMI
+    ' style sheet with a stray "}".
+    <Theory>
+    <InlineData("<tt xmlns=""http://www.w3.org/ns/ttml""><body><div><p begin=""00:00:01.000"" end=""5s"">Hi</p></div></body></tt>")>
+    <InlineData("<SAMI><STYLE>P { color: white }}</STYLE><BODY><SYNC Start=1000><P>Hi</P></BODY></SAMI>")>
+    Public Sub ParsersHandOnWhatTheyCannotRead(ByVal text As String)
+        Dim parser As ICaptionPaser = If(text.StartsWith("<tt"), CType(New TtmlDfxpLoader(), ICaptionPaser), New Samiloader())
+        Assert.ThrowsAny(Of Exception)(Sub() parser.ParseCaptionData(New StringReader(text)))
+    End Sub
+
     <Fact>
     Public Sub JsonStartLayoutKeepsAnItemWithoutEndAndSortsByStart()
         Assert.Equal("1000-3000 A|3000-4000 B", Load(Temp("[{""start"":3.0,""end"":4.0,""text"":""B""},{""start"":1.0,""text"":""A""}]")))

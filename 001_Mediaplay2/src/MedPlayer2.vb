@@ -340,9 +340,8 @@ Public Class MedPlayer2
                 ID3 = TagLib.File.Create(_Url)
 
                 Thread.Sleep(10)
-                ' If the file has no performer, First throws and neither artist nor title is
-                ' updated, so the values from the previous file remain.
-                _Artist = Trim(ID3.Tag.Performers.First)
+                ' A file without a performer gets an empty artist.
+                _Artist = Trim(ID3.Tag.Performers.FirstOrDefault)
 
                 _Title = Trim(ID3.Tag.Title)
                 Dim lyric As String = ID3.Tag.Lyrics
@@ -389,7 +388,7 @@ Public Class MedPlayer2
             Try
                 ID3 = TagLib.File.Create(_Url)
                 Thread.Sleep(10)
-                _Artist = Trim(ID3.Tag.Performers.First)
+                _Artist = Trim(ID3.Tag.Performers.FirstOrDefault)
                 _Title = Trim(ID3.Tag.Title)
 
                 Dim lyric As String = ID3.Tag.Lyrics

@@ -34,10 +34,11 @@ Public Class TtmlDfxpLoader
                 Next
             End If
 
-            ' Any exception thrown above lands in the empty Catch, so listeners get no
+            ' Any exception thrown above goes on to the caller, so listeners get no
             ' CaptionLoaded event at all for that document.
             RaiseEvent CaptionLoaded(Sami)
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub

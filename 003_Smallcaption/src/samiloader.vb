@@ -27,10 +27,11 @@ Public Class Samiloader
                     End If
                 Next
             End If
-            ' Reached only when every step succeeds; any exception is swallowed below and the
+            ' Reached only when every step succeeds; any exception goes on to the caller and the
             ' event does not fire for this data.
             RaiseEvent CaptionLoaded(Sami)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 

@@ -7,8 +7,8 @@ Public Class Samiloader
 
 
     Public Sub ParseCaptionData(ByVal data As System.IO.StringReader) Implements ICaptionPaser.ParseCaptionData
-        ' Any exception here is swallowed, and CaptionLoaded is then not raised at all, so
-        ' listeners get nothing rather than a partial list.
+        ' Any exception here goes on to the caller, and CaptionLoaded is then not raised at all,
+        ' so listeners get nothing rather than a partial list.
         Try
             Dim source = data.ReadToEnd
             Dim cssp As New cssparse
@@ -41,7 +41,7 @@ Public Class Samiloader
             End If
             RaiseEvent CaptionLoaded(Sami)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

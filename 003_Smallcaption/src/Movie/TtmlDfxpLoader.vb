@@ -63,10 +63,10 @@ Public Class TtmlDfxpLoader
             End If
 
             ' Listeners receive the same list instance that Sami holds. If anything above throws,
-            ' no event is raised and Sami keeps whatever was last assigned to it.
+            ' no event is raised and the exception goes on to the caller.
             RaiseEvent CaptionLoaded(Sami)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -321,7 +321,7 @@ Public Class TtmlDfxpLoader
                     Next
                     If _temp.Attributes.ContainsKey("id") Then
                         ' SortedList.Add throws on a duplicate id. In the namespaced path that
-                        ' exception reaches ParseCaptionData's Catch, and nothing is loaded.
+                        ' exception goes on through ParseCaptionData, and nothing is loaded.
                         _stylecssList.Add(_temp.Attributes("id"), _temp)
                     End If
                 End If
